@@ -11,7 +11,7 @@ Partial Public Class User
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents txt_Code As Global.ESH_Textbox
+    Protected WithEvents txt_Code As ESH_Textbox
 
     '''<summary>
     '''txt_Name control.
@@ -20,7 +20,7 @@ Partial Public Class User
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents txt_Name As Global.ESH_Textbox
+    Protected WithEvents txt_Name As ESH_Textbox
 
     '''<summary>
     '''Z_Ostan control.
@@ -47,7 +47,7 @@ Partial Public Class User
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents txtShobe As Global.ESH_Textbox
+    Protected WithEvents txtShobe As ESH_Textbox
 
     '''<summary>
     '''IS_PASS control.
@@ -65,7 +65,7 @@ Partial Public Class User
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents txt_Pass1 As Global.ESH_Textbox
+    Protected WithEvents txt_Pass1 As ESH_Textbox
 
     '''<summary>
     '''txt_Pass2 control.
@@ -74,7 +74,7 @@ Partial Public Class User
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents txt_Pass2 As Global.ESH_Textbox
+    Protected WithEvents txt_Pass2 As ESH_Textbox
 
     '''<summary>
     '''IS_WEB_Master control.
