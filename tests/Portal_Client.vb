@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Walks the running portal over HTTP as a browser would: keeps its cookies, follows redirects and
-''' posts a page's form back with its hidden fields.
+''' posts a page's form back with its fields.
 ''' </summary>
 Public Class Portal_Client
     Public Const Base As String = "http://localhost:8080"
@@ -18,20 +18,38 @@ Public Class Portal_Client
         Return Send(Client.GetAsync(Base & Path))
     End Function
 
-    Public Function Post(Fields As Dictionary(Of String, String)) As String
+    ''' <summary>
+    ''' The page's form as a browser sends it: hidden and text inputs, checked boxes and selected
+    ''' options, with Fields (by name or by control ID) set on top; a Nothing value leaves one out.
+    ''' </summary>
+    Public Function Form_Fields(Fields As Dictionary(Of String, String)) As Dictionary(Of String, String)
         Dim Form As New Dictionary(Of String, String)
-        For Each M As Match In Regex.Matches(Html, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]*"" value=""([^""]*)""")
-            Form(M.Groups(1).Value) = WebUtility.HtmlDecode(M.Groups(2).Value)
+        For Each M As Match In Regex.Matches(Html, "<input\b[^>]*>")
+            Dim Kind As String = Attribute(M.Value, "type").ToLower()
+            If Attribute(M.Value, "name") = "" OrElse {"submit", "image", "button", "file"}.Contains(Kind) Then Continue For
+            If (Kind = "checkbox" OrElse Kind = "radio") AndAlso Not M.Value.Contains("checked") Then Continue For
+            Form(Attribute(M.Value, "name")) = If(Kind = "checkbox" AndAlso Not M.Value.Contains("value="), "on", Attribute(M.Value, "value"))
+        Next
+        For Each M As Match In Regex.Matches(Html, "(?s)<select\b([^>]*)>(.*?)</select>")
+            Dim Chosen As Match = Regex.Match(M.Groups(2).Value, "<option[^>]*selected[^>]*>")
+            If Not Chosen.Success Then Chosen = Regex.Match(M.Groups(2).Value, "<option[^>]*>")
+            If Chosen.Success Then Form(Attribute(M.Groups(1).Value, "name")) = Attribute(Chosen.Value, "value")
         Next
         For Each Field In Fields
-            Form(Field.Key) = Field.Value
+            Dim Name As String = Regex.Match(Html, "name=""([^""]*\$" & Regex.Escape(Field.Key) & ")""").Groups(1).Value
+            If Name = "" Then Name = Field.Key
+            If Field.Value Is Nothing Then Form.Remove(Name) Else Form(Name) = Field.Value
         Next
-        Return Send(Client.PostAsync(Url, New FormUrlEncodedContent(Form)))
+        Return Form
+    End Function
+
+    Public Function Post(Fields As Dictionary(Of String, String)) As String
+        Return Send(Client.PostAsync(Url, New FormUrlEncodedContent(Form_Fields(Fields))))
     End Function
 
     ''' <summary>Posts back what a control's __doPostBack('target','argument') call on the page names.</summary>
-    Public Function Post_Event(Argument_Pattern As String) As String
-        Dim M As Match = Regex.Match(WebUtility.HtmlDecode(Html), "__doPostBack\('([^']+)','(" & Argument_Pattern & ")'\)")
+    Public Function Post_Event(Argument_Pattern As String, Optional Target_Pattern As String = "[^']+") As String
+        Dim M As Match = Regex.Match(WebUtility.HtmlDecode(Html), "__doPostBack\('(" & Target_Pattern & ")','(" & Argument_Pattern & ")'\)")
         If Not M.Success Then Throw New InvalidOperationException("no postback " & Argument_Pattern & " on " & Url)
         Return Post(New Dictionary(Of String, String) From {{"__EVENTTARGET", M.Groups(1).Value}, {"__EVENTARGUMENT", M.Groups(2).Value}})
     End Function
@@ -50,11 +68,16 @@ Public Class Portal_Client
         End Get
     End Property
 
+    ''' <summary>The value of the input whose ID ends with Id.</summary>
     Public Function Value_Of(Id As String) As String
-        Return WebUtility.HtmlDecode(Regex.Match(Html, "id=""" & Id & """[^>]*value=""([^""]*)""|value=""([^""]*)""[^>]*id=""" & Id & """").Result("$1$2"))
+        Return Attribute(Regex.Match(Html, "<input\b[^>]*\bid=""([^""]*_)?" & Id & """[^>]*>").Value, "value")
     End Function
 
-    Private Function Send(Request As Task(Of HttpResponseMessage)) As String
+    Private Shared Function Attribute(Tag As String, Name As String) As String
+        Return WebUtility.HtmlDecode(Regex.Match(Tag, "\b" & Name & "=""([^""]*)""").Groups(1).Value)
+    End Function
+
+    Protected Function Send(Request As Task(Of HttpResponseMessage)) As String
         Last = Request.Result
         Url = Last.RequestMessage.RequestUri.ToString()
         Html = Last.Content.ReadAsStringAsync().Result
