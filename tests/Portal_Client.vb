@@ -47,6 +47,16 @@ Public Class Portal_Client
         Return Send(Client.PostAsync(Url, New FormUrlEncodedContent(Form_Fields(Fields))))
     End Function
 
+    ''' <summary>Posts the form as multipart data, with a file in the file input whose ID ends with File_Id.</summary>
+    Public Function Post_File(Fields As Dictionary(Of String, String), File_Id As String, File_Name As String, Data As Byte()) As String
+        Dim Content As New MultipartFormDataContent()
+        For Each Field In Form_Fields(Fields)
+            Content.Add(New StringContent(Field.Value), Field.Key)
+        Next
+        Content.Add(New ByteArrayContent(Data), Regex.Match(Html, "name=""([^""]*\$" & File_Id & ")""").Groups(1).Value, File_Name)
+        Return Send(Client.PostAsync(Url, Content))
+    End Function
+
     ''' <summary>Posts back what a control's __doPostBack('target','argument') call on the page names.</summary>
     Public Function Post_Event(Argument_Pattern As String, Optional Target_Pattern As String = "[^']+") As String
         Dim M As Match = Regex.Match(WebUtility.HtmlDecode(Html), "__doPostBack\('(" & Target_Pattern & ")','(" & Argument_Pattern & ")'\)")
