@@ -11,4 +11,4 @@ for i in $(seq 1 90); do
   curl -sf -o /dev/null http://localhost:53383/Salary_Info.asmx && curl -sf -o /dev/null http://localhost:8080/Login.aspx && break
   sleep 1
 done
-mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Tests.dll
+mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Tests.dll
