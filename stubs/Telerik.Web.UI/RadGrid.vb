@@ -177,7 +177,6 @@ Namespace Telerik.Web.UI
 
         Public ReadOnly Property MasterTableView As GridTableView
         Public Property DataSource As Object
-        Public Property AutoGenerateColumns As Boolean = True
 
         Private Rows As DataTable
         Private Is_Bound As Boolean
@@ -188,13 +187,8 @@ Namespace Telerik.Web.UI
 
         Public Sub Rebind()
             RaiseEvent NeedDataSource(Me, New GridNeedDataSourceEventArgs)
-            If TypeOf DataSource Is DataView Then
-                Rows = CType(DataSource, DataView).ToTable()
-            Else
-                Rows = TryCast(DataSource, DataTable)
-            End If
-            If Rows Is Nothing Then Rows = New DataTable
-            If AutoGenerateColumns Then MasterTableView.Make_Columns(Rows)
+            Rows = If(TryCast(DataSource, DataTable), New DataTable)
+            MasterTableView.Make_Columns(Rows)
 
             ' The key values of each row stay in view state for the item commands of the next postback.
             Dim Keys As New ArrayList
@@ -241,7 +235,7 @@ Namespace Telerik.Web.UI
                 writer.Write("<th style=""" & Style & """>" & HttpUtility.HtmlEncode(Col.HeaderText) & "</th>")
             Next
             writer.Write("</tr></thead><tbody>")
-            If Rows Is Nothing OrElse Rows.Rows.Count = 0 Then
+            If Rows.Rows.Count = 0 Then
                 writer.Write("<tr class=""rgNoRecords""><td colspan=""" & Math.Max(Shown.Count, 1) & """>رکوردی برای نمایش وجود ندارد</td></tr>")
             Else
                 For I As Integer = 0 To Rows.Rows.Count - 1
