@@ -184,8 +184,10 @@ Partial Public Class ReportSalary
         Response.Write("<style> TABLE { border:dotted 1px #999; } TD { border:dotted 1px #D5D5D5; text-align:center } </style>")
 
         Response.Write(sw.ToString)
-        ' Ends the response so no page markup follows the grid.
-        Response.End()
+        ' Sends the grid, drops the page markup that would follow it and ends the request.
+        Response.Flush()
+        Response.SuppressContent = True
+        Context.ApplicationInstance.CompleteRequest()
 
 
     End Sub

@@ -34,11 +34,22 @@ Public Class SalaryReportTests
         Assert.Contains("<td>202</td><td>زهرا نوری</td>", Web.Html)
         Assert.DoesNotContain("حسین کاظمی", Web.Html)
 
-        Web.Post(New Dictionary(Of String, String) From {{"cmdExport", "خروجی اکسل"}})
-        Assert.Equal("application/vnd.ms-excel", Web.Last.Content.Headers.ContentType.MediaType)
-        Assert.Equal("attachment", Web.Last.Content.Headers.ContentDisposition.DispositionType)
-        Assert.Equal("Salary_Bijack.xls", Web.Last.Content.Headers.ContentDisposition.FileName)
-        Assert.Contains("<td>202</td><td>زهرا نوری</td>", Web.Html)
+        ' The page followed the grid only some of the time, most often after the server had sent
+        ' static files, so the export is posted several times, each after the page's style sheet
+        ' as a browser fetches it.
+        Dim Report_Page As String = Web.Html, Report_Url As String = Web.Url
+        For Try_Number As Integer = 1 To 10
+            Web.Open("/Styles/Site.css")
+            Web.Html = Report_Page
+            Web.Url = Report_Url
+            Web.Post(New Dictionary(Of String, String) From {{"cmdExport", "خروجی اکسل"}})
+            Assert.Equal("application/vnd.ms-excel", Web.Last.Content.Headers.ContentType.MediaType)
+            Assert.Equal("attachment", Web.Last.Content.Headers.ContentDisposition.DispositionType)
+            Assert.Equal("Salary_Bijack.xls", Web.Last.Content.Headers.ContentDisposition.FileName)
+            Assert.Contains("<td>202</td><td>زهرا نوری</td>", Web.Html)
+            Assert.DoesNotContain("<form", Web.Html)
+            Assert.DoesNotContain("__VIEWSTATE", Web.Html)
+        Next
     End Sub
 
     <Fact>
