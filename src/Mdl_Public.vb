@@ -46,9 +46,9 @@ Public Class Quadetra_Master
     Inherits System.Web.UI.MasterPage
 
     ''' <summary>
-    ''' Shared, so it holds the name from the latest page load across all sessions.
+    ''' The signed-in user's name for this request's header.
     ''' </summary>
-    Public Shared Name_C As String
+    Public Name_C As String
     Dim Shobe_Object As ST_Shobe_Object
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
