@@ -78,7 +78,7 @@ Module Mdl_Web
 
             ' Example: with 8 render columns, Number_RenderCol is 6. The loop sets
             ' RenderColumns(7) down to (3) to OrderIndex 5 down to 1, and render columns 0 to 2
-            ' are not touched. Print then takes 6, and the edit and delete columns take 7.
+            ' are not touched. Print then takes 6, edit 7 and delete 8.
             For i As Integer = Number_RenderCol To 2 Step -1
                 DGW.MasterTableView.RenderColumns(i + 1).OrderIndex = i - 1
             Next
@@ -92,7 +92,7 @@ Module Mdl_Web
             End If
 
             If IsNothing(COL_Delete) = False Then
-                COL_Delete.OrderIndex = Number_RenderCol + 1
+                COL_Delete.OrderIndex = Number_RenderCol + 2
             End If
 
             DGW.MasterTableView.Rebind()
@@ -234,7 +234,7 @@ Module Mdl_Web
 
         ' A reply starting with "Error" is treated as no data, and an empty table is returned
         ' instead of parsing it.
-        If TMP_Get_Data <> Nothing And TMP_Get_Data.StartsWith("Error") = False Then
+        If TMP_Get_Data <> Nothing AndAlso TMP_Get_Data.StartsWith("Error") = False Then
             DT_List = JsonConvert.DeserializeObject(Of DataTable)(TMP_Get_Data)
         End If
 
@@ -491,7 +491,7 @@ Module Mdl_Web
         ' Type_Amar is sent as a plain integer, while the user code and IP are encrypted.
         TMP_Get_Data = PM_DecryptStr(WS_Salary.Get_Shobe_Amar(TMP_Code_User, Type_Amar, TMP_IP), Web_Send_Enc)
 
-        If TMP_Get_Data <> Nothing And TMP_Get_Data.StartsWith("Error") = False Then
+        If TMP_Get_Data <> Nothing AndAlso TMP_Get_Data.StartsWith("Error") = False Then
             DT_List = JsonConvert.DeserializeObject(Of DataTable)(TMP_Get_Data)
         End If
 
