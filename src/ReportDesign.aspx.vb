@@ -82,10 +82,9 @@ Public Class ReportDesign
             ' selected.
             If CMB_Report.SelectedIndex > -1 Then Name_RPT = CMB_Report.SelectedValue
 
-            report.RegData(ds)
-
-
+            ' Loading the template replaces any data registered before it.
             report.Load(Name_RPT)
+            report.RegData(ds)
             StiWebDesigner1.Report = report
 
 

@@ -91,12 +91,12 @@ Partial Public Class ReportSalary
                 Exit Sub
             End If
             If CMB_Report.SelectedIndex > -1 Then Name_RPT = CMB_Report.SelectedValue
-            Report.RegData(ds)
 
 
             ' Loading the selected path replaces the template left in Report by the last file
-            ' L_Data read.
+            ' L_Data read, and any data registered before it, so the data is registered after.
             Report.Load(Name_RPT)
+            Report.RegData(ds)
             StiWebViewer1.Report = Report
 
 

@@ -22,9 +22,10 @@ Namespace Stimulsoft.Report
         Public Property ReportDescription As String
         Public ReadOnly Property Tables As New List(Of DataTable)
 
-        ''' <summary>Reads the template's alias and description; the registered data stays.</summary>
+        ''' <summary>Replaces the report with the template: its alias and description, and no registered data.</summary>
         Public Sub Load(Path As String)
             Dim Doc As XDocument = XDocument.Load(Path)
+            Tables.Clear()
             ReportAlias = CStr(Doc.Root.Element("ReportAlias"))
             ReportDescription = CStr(Doc.Root.Element("ReportDescription"))
         End Sub
