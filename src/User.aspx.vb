@@ -22,6 +22,7 @@ Public Class User
         ' kept across postbacks. A value above zero edits that user; otherwise a new one is
         ' created.
         Code_User = PM_Null_Load(Request.QueryString("STID"))
+        If ViewState("New_User") Then Code_User = 0
 
         If Not IsPostBack Then
             If Not IsPostBack Then
@@ -97,6 +98,13 @@ Public Class User
 
 
 
+        ' A new user needs a branch: an unfilled list has none, and the placeholder's value is 0.
+        Z_Shobe.Style("background-color") = "white"
+        If Code_User = 0 AndAlso Val(Z_Shobe.SelectedValue) = 0 Then
+            Z_Shobe.Style("background-color") = "red"
+            IS_Err = True
+        End If
+
         ' Only L_Data makes this box visible, so while it is hidden the password pair is always
         ' checked.
         If IS_PASS.Checked Or Not IS_PASS.Visible Then
@@ -127,10 +135,10 @@ Public Class User
 
         If Not Dbl_Data Is Nothing Then
 
-            ' An unknown id falls back to new-user mode for this request only, as Code_User is
-            ' read again on the next postback.
+            ' An unknown id falls back to new-user mode, kept in view state for the postbacks.
             If Dbl_Data.Rows.Count = 0 Then
                 Code_User = 0
+                ViewState("New_User") = True
                 Exit Sub
             End If
 

@@ -41,7 +41,7 @@ Public Class UserTests
     End Sub
 
     <Fact>
-    Public Sub Empty_Name_Or_Differing_Passwords_Save_Nothing_And_Mark_The_Box()
+    Public Sub Empty_Name_Differing_Passwords_Or_No_Branch_Save_Nothing_And_Mark_The_Box()
         Dim Web As New Portal_Client
         Web.Sign_In("1", "admin1000")
         Fill_New_User(Web)
@@ -55,6 +55,18 @@ Public Class UserTests
 
         Web.Post(New Dictionary(Of String, String) From {{"Z_Shobe", "2000"}, {"txt_Name$txt", "نام"}, {"txt_Pass1$txt", "one"}, {"txt_Pass2$txt", "two"}, {"cmdSave", "ذخیره"}})
         Assert.Contains("/User.aspx", Web.Url)
+        Web.Open("/User.aspx?STID=0")
+        Assert.Equal(Code, Web.Value_Of("txt_Code_txt"))
+
+        ' No province chosen, so the branch list is empty; then the branch placeholder.
+        Dim Filled As New Dictionary(Of String, String) From {{"txt_Name$txt", "نام"}, {"txt_Pass1$txt", "one"}, {"txt_Pass2$txt", "one"}, {"cmdSave", "ذخیره"}}
+        Web.Post(Filled)
+        Assert.True(Web.Last.IsSuccessStatusCode)
+        Assert.Matches("<select[^>]*Z_Shobe[^>]*background-color:red", Web.Html)
+        Fill_New_User(Web)
+        Web.Post(Filled)
+        Assert.Contains("/User.aspx", Web.Url)
+        Assert.Matches("<select[^>]*Z_Shobe[^>]*background-color:red", Web.Html)
         Web.Open("/User.aspx?STID=0")
         Assert.Equal(Code, Web.Value_Of("txt_Code_txt"))
     End Sub
