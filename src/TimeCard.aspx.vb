@@ -18,7 +18,7 @@ Public Class TimeCard
         If EMP <> "" Then
             Dim DT As DataTable = Mdl_Web.Get_TimeCard_People(Val(Session("Code_User")), STID, EMP, "")
             If DT.Rows.Count > 0 Then
-                Session("EMP") = DT.Rows(0)("EMP")
+                ViewState("EMP") = DT.Rows(0)("EMP")
                 Name_EMP.Value = DT.Rows(0)("Name_EMP")
                 WorkDayIns.Value = PM_Null_Load(DT.Rows(0)("WorkDayIns"))
                 OverHour.Value = PM_Null_Load(DT.Rows(0)("OverHour"))
@@ -68,7 +68,7 @@ Public Class TimeCard
         Dim AB_Peyk As String = Me.AB_Peyk.Value
         Dim AB_Madad As String = Me.AB_Madad.Value
 
-        Dim Result As Boolean = Mdl_Web.Set_TimeCard_People(STID, "", Session("EMP"), WorkDayIns, OverHour, MissionDay, Absence, DelayMin, Shift, Sentry, Reward _
+        Dim Result As Boolean = Mdl_Web.Set_TimeCard_People(STID, "", ViewState("EMP"), WorkDayIns, OverHour, MissionDay, Absence, DelayMin, Shift, Sentry, Reward _
                                                              , AB_Jarime _
                                                              , AB_Vam _
                                                              , AB_Mosaede _

@@ -24,6 +24,17 @@ Public Class TimeCardTests
         Assert.Equal("17", Web.Value_Of("OverHour"))
         Assert.Equal("2500000", Web.Value_Of("AB_Vam"))
         Assert.Equal("1500000", Web.Value_Of("Shift"))
+
+        ' Another card opened in a second tab before the first is saved.
+        Dim First_Card As String = Web.Html, First_Url As String = Web.Url
+        Web.Open("/TimeCard/TimeCardList.aspx")
+        Web.Post_Event("EditForms\$0")
+        Assert.Contains("EMP=101", Web.Url)
+        Web.Html = First_Card
+        Web.Url = First_Url
+        Web.Post(New Dictionary(Of String, String) From {{"OverHour", "19"}, {"__EVENTTARGET", "ctl00$ContentPlaceHolder1$cmdSave"}})
+        Assert.EndsWith("/TimeCard/TimeCardList.aspx", Web.Url)
+        Assert.Contains("<td>سارا محمدی</td><td>شعبه شمال تهران</td><td>1405/09</td><td>28</td><td>19</td>", Web.Html)
     End Sub
 
 End Class
