@@ -119,7 +119,7 @@ Public Class ESH_Textbox
                     Return True
                 End If
 
-            Case xNoe_Text._String, xNoe_Text._Pass
+            Case xNoe_Text._String, xNoe_Text._Pass, xNoe_Text._MultiLine
                 If txt.Text <> "" Then
                     Return True
                 End If

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Web.UI.WebControls
 Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -25,6 +26,22 @@ Public Class ModuleTests
 
         Assert.Equal("line one" & vbNewLine & "line two", Mdl_Web.UnZip(Bytes, "secret", Dir))
         Assert.Null(Mdl_Web.UnZip(Bytes, "wrong", Dir))
+    End Sub
+
+    ''' <summary>The box with the TextBox that its markup declares.</summary>
+    Private Class Box_With_Text
+        Inherits ESH_Textbox
+        Public Sub New()
+            txt = New TextBox()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub Multi_Line_Box_Is_Valid_Only_With_Text()
+        Dim Box As New Box_With_Text With {.Noe_Text = ESH_Textbox.xNoe_Text._MultiLine, .Text = "سطر یک"}
+        Assert.True(Box.Check_Validate())
+        Box.Text = ""
+        Assert.False(Box.Check_Validate())
     End Sub
 
     <Fact>
