@@ -63,12 +63,12 @@ Public Class ESH_Combo_Find
     End Property
 
     Public Function Check_Validate() As Boolean
-        Combox.Attributes("background-color") = "white"
+        Combox.Style("background-color") = "white"
         Check_Validate = False
         If Combox.Value <> "" Then
             Return True
         End If
-        Combox.Attributes("background-color") = "red"
+        Combox.Style("background-color") = "red"
         Return False
     End Function
 End Class

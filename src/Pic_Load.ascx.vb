@@ -183,6 +183,7 @@ Public Class Pic_Load
             img.Dispose()
             imgThumb.Dispose()
         Catch ex As Exception
+            If img IsNot Nothing Then img.Dispose()
             Return False
         End Try
 
