@@ -85,7 +85,7 @@ Public Class ESH_Textbox
                 Case xNoe_Text._Num, xNoe_Text._Num_Ashar
                     ' Val reads only the leading number, so "12abc" gives "12" and "abc" gives
                     ' "0".
-                    Return CStr(Val(txt.Text))
+                    Return Val(txt.Text)
                 Case xNoe_Text._Num_Adad
                     Return Extract_Number()
                 Case xNoe_Text._Num_Ashar_Adad
@@ -142,7 +142,7 @@ Public Class ESH_Textbox
                 xR = xR & Trim(vC)
 
             ElseIf IsNumeric(vC) AndAlso CDbl(vC) = Val(vC) Then
-                xR = xR & CStr(Val(vC))
+                xR = xR & Val(vC)
             End If
         Next
         Return xR

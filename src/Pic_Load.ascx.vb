@@ -50,7 +50,7 @@ Public Class Pic_Load
         Set(value As Boolean)
             ' Any assignment hides cmdClear. Only the upload control follows value.
             cmdClear.Visible = False
-            RadAsyncUpload1.Visible = CBool(IIf(value = True, False, True))
+            RadAsyncUpload1.Visible = Not value
             xDisabled = value
 
         End Set
@@ -117,7 +117,7 @@ Public Class Pic_Load
         Randomize()
         ' A random prefix plus the original base name, always with ".jpg". For example "photo.png"
         ' becomes "4821937_photo.jpg". Two uploads can still draw the same name.
-        Dim sFileName As String = CStr(Math.Round(Rnd() * 10000000.0!, 0)) & "_" & Path.GetFileNameWithoutExtension(e.File.FileName) & ".jpg"
+        Dim sFileName As String = Math.Round(Rnd() * 10000000.0!, 0) & "_" & Path.GetFileNameWithoutExtension(e.File.FileName) & ".jpg"
         e.File.SaveAs(HttpContext.Current.Server.MapPath(xDir_tmp) & sFileName)
         Image1.ImageUrl = xDir_tmp & sFileName
         ' Save finds the temp file through this attribute, which view state keeps across
