@@ -25,21 +25,18 @@ Public Class User
         If ViewState("New_User") Then Code_User = 0
 
         If Not IsPostBack Then
-            If Not IsPostBack Then
-                Dim List_Z_Ostan As New DataTable, IS_Default As Boolean = True
+            Dim List_Z_Ostan As New DataTable, IS_Default As Boolean = True
 
-                List_Z_Ostan = Mdl_Web.Get_List_Ostan(Session("Code_User"))
+            List_Z_Ostan = Mdl_Web.Get_List_Ostan(Session("Code_User"))
 
-                ' With exactly one province there is no placeholder and its branches load at once,
-                ' since a list the user cannot change never raises SelectedIndexChanged.
-                If List_Z_Ostan.Rows.Count = 1 Then
-                    IS_Default = False
-                End If
-                Get_Child(Z_Ostan, List_Z_Ostan, IS_Default)
-                If Not IS_Default Then
-                    Z_Ostan_SelectedIndexChanged(Nothing, Nothing)
-                End If
-
+            ' With exactly one province there is no placeholder and its branches load at once,
+            ' since a list the user cannot change never raises SelectedIndexChanged.
+            If List_Z_Ostan.Rows.Count = 1 Then
+                IS_Default = False
+            End If
+            Get_Child(Z_Ostan, List_Z_Ostan, IS_Default)
+            If Not IS_Default Then
+                Z_Ostan_SelectedIndexChanged(Nothing, Nothing)
             End If
 
             If Code_User > 0 Then
