@@ -50,34 +50,15 @@ Public Class TimeCard
 
     Private Function S_Data() As Boolean
         Dim STID As String = PM_Null_Load(Request.QueryString("STID"))
-        Dim Name_EMP As String = Me.Name_EMP.Value
-        Dim WorkDayIns As String = Me.WorkDayIns.Value
-        Dim OverHour As String = Me.OverHour.Value
-        Dim MissionDay As String = Me.MissionDay.Value
-        Dim Absence As String = Me.Absence.Value
-        Dim DelayMin As String = Me.DelayMin.Value
-        Dim Shift As String = Me.Shift.Value
-        Dim Sentry As String = Me.Sentry.Value
-        Dim Reward As String = Me.Reward.Value
-
-        Dim AB_Jarime As String = Me.AB_Jarime.Value
-        Dim AB_Vam As String = Me.AB_Vam.Value
-        Dim AB_Mosaede As String = Me.AB_Mosaede.Value
-        Dim AB_Mosharekat As String = Me.AB_Mosharekat.Value
-        Dim AB_Mosharekat2 As String = Me.AB_Mosharekat2.Value
-        Dim AB_Peyk As String = Me.AB_Peyk.Value
-        Dim AB_Madad As String = Me.AB_Madad.Value
-
-        Dim Result As Boolean = Mdl_Web.Set_TimeCard_People(STID, "", ViewState("EMP"), WorkDayIns, OverHour, MissionDay, Absence, DelayMin, Shift, Sentry, Reward _
-                                                             , AB_Jarime _
-                                                             , AB_Vam _
-                                                             , AB_Mosaede _
-                                                             , AB_Mosharekat _
-                                                             , AB_Mosharekat2 _
-                                                             , AB_Peyk _
-                                                             , AB_Madad _
-                                                             )
-        Return Result
+        Return Mdl_Web.Set_TimeCard_People(STID, "", ViewState("EMP"), WorkDayIns.Value, OverHour.Value, MissionDay.Value, Absence.Value, DelayMin.Value, Shift.Value, Sentry.Value, Reward.Value _
+                                           , AB_Jarime.Value _
+                                           , AB_Vam.Value _
+                                           , AB_Mosaede.Value _
+                                           , AB_Mosharekat.Value _
+                                           , AB_Mosharekat2.Value _
+                                           , AB_Peyk.Value _
+                                           , AB_Madad.Value _
+                                           )
     End Function
 
 End Class
